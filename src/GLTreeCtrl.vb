@@ -74,11 +74,12 @@ Public Class GLTreeCtrl
 
     ''' <summary>
     ''' Single quotes are doubled so the value stays inside its quoted literal, and backslashes are
-    ''' doubled as well. For example, O'Ne\x becomes O''Ne\\x. The characters % and _ pass through
+    ''' doubled twice, for the literal and for LIKE, which also escapes with a backslash, so they
+    ''' match as typed. For example, O'Ne\x becomes O''Ne\\\\x. The characters % and _ pass through
     ''' unchanged and still act as LIKE wildcards.
     ''' </summary>
     Private Function SqlText(ByVal value As String) As String
-        Return Replace(Replace(value, "\", "\\"), "'", "''")
+        Return Replace(Replace(value, "\", "\\\\"), "'", "''")
     End Function
 
     Private Sub Find_Now()
