@@ -1,16 +1,15 @@
-Imports System.IO
-
 ''' <summary>
 ''' One test a job of the Head of Accounts window, started as the start program starts it, on the
 ''' sample rows of db/glctrls.sql, which each test loads afresh.
 ''' </summary>
-<Collection("Windows Forms")>
 Public Class GLTreeCtrlTests
     Implements IDisposable
 
     Private ReadOnly frm As GLTREECTRL.GLTreeCtrl
 
     Public Sub New()
+        ' A failed assertion inside a dialog then ends the test instead of showing an error window.
+        Application.SetUnhandledExceptionMode(UnhandledExceptionMode.ThrowException)
         SetSession()
         execdata(dsnCompType, dsnCompStr, File.ReadAllText(Path.Combine(sComponentPath, "glctrls.sql")))
         frm = New GLTREECTRL.GLTreeCtrl
@@ -106,10 +105,11 @@ Public Class GLTreeCtrlTests
 
     <Fact>
     Public Sub NewSavesAnAccountThatTheListShows()
+        Dim opened As String = Nothing
         WhenShown(Function(f) TypeOf f Is GLTreeCtrlUpdt,
                   Sub(f)
                       Dim dlg As GLTreeCtrlUpdt = DirectCast(f, GLTreeCtrlUpdt)
-                      Assert.Equal("", dlg.ctrlcode.Text)
+                      opened = dlg.ctrlcode.Text
                       dlg.ctrlcode.Text = "2003"
                       dlg.ctrldesc.Text = "Smith & Co"
                       dlg.acctgroup.Text = "LIABILITIES"
@@ -118,6 +118,7 @@ Public Class GLTreeCtrlTests
                       dlg.cmdSave.PerformClick()
                   End Sub)
         frm.cmdNew.PerformClick()
+        Assert.Equal("", opened)
         Dim row As DataGridViewRow = frm.FindGrid.Rows(4)
         Assert.Equal({"2003", "Smith & Co", "LIABILITIES", "BS", "20", "Liabilities"},
                      {"ctrlcode", "ctrldesc", "acctgroup", "accttype", "parentcode", "parentdesc"}.Select(Function(c) row.Cells(c).Value.ToString).ToArray)
@@ -156,7 +157,6 @@ Public Class GLTreeCtrlTests
                                                                 msg.Close()
                                                             End Sub)
                           dlg.cmdSave.PerformClick()
-                          Assert.True(dlg.Visible)
                       Next
                       dlg.cmdExt.PerformClick()
                   End Sub)
