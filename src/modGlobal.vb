@@ -19,9 +19,6 @@ Public Module modGlobal
         Return conn
     End Function
 
-    ''' <summary>
-    ''' Makes a command for the query with its values bound to @p0, @p1, ... in order.
-    ''' </summary>
     Private Function MakeCommand(ByVal conn As MySqlConnection, ByVal query As String, ByVal values() As Object) As MySqlCommand
         Dim cmd As New MySqlCommand(query, conn)
         For i As Integer = 0 To values.Length - 1
@@ -51,12 +48,16 @@ Public Module modGlobal
         Return FillTable(dt, CompType, CompStr, query, New Object() {})
     End Function
 
+    ''' <summary>
+    ''' Returns the rows of the query, with its values bound to @p0, @p1, ... in order.
+    ''' </summary>
     Public Function getdata(ByVal CompType As String, ByVal CompStr As String, ByVal query As String, ByVal ParamArray values() As Object) As DataTable
         Return FillTable(New DataTable, CompType, CompStr, query, values)
     End Function
 
     ''' <summary>
-    ''' Runs an insert, update or delete and returns the number of rows it changed.
+    ''' Runs an insert, update or delete with its values bound as getdata binds them, and returns
+    ''' the number of rows it changed.
     ''' </summary>
     Public Function execdata(ByVal CompType As String, ByVal CompStr As String, ByVal query As String, ByVal ParamArray values() As Object) As Integer
         Using conn As MySqlConnection = OpenConnection(CompType, CompStr)
