@@ -8,7 +8,7 @@ Public Class GLTreeCtrlTests
     Private ReadOnly frm As GLTREECTRL.GLTreeCtrl
 
     Public Sub New()
-        ' A failed assertion inside a dialog then ends the test instead of showing an error window.
+        ' An exception inside a dialog's handler then fails the test instead of opening an error window.
         Application.SetUnhandledExceptionMode(UnhandledExceptionMode.ThrowException)
         SetSession()
         execdata(dsnCompType, dsnCompStr, File.ReadAllText(Path.Combine(sComponentPath, "glctrls.sql")))
@@ -29,7 +29,7 @@ Public Class GLTreeCtrlTests
     End Function
 
     ''' <summary>
-    ''' Runs action on the first visible form that match picks, once a modal loop shows it.
+    ''' Runs action on the first visible form for which match is True, once a modal loop shows it.
     ''' </summary>
     Private Shared Sub WhenShown(ByVal match As Func(Of Form, Boolean), ByVal action As Action(Of Form))
         Dim tmr As New Timer With {.Interval = 100}
