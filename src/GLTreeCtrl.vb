@@ -313,7 +313,7 @@ Public Class GLTreeCtrl
                         ElseIf Len(Trim(FindGrid.Rows(iCtr).Cells(jCtr).Value)) <= 0 Then
                             sb.Append("&nbsp")
                         Else
-                            sb.Append(FindGrid.Rows(iCtr).Cells(jCtr).Value)
+                            sb.Append(System.Net.WebUtility.HtmlEncode(CStr(FindGrid.Rows(iCtr).Cells(jCtr).Value)))
                         End If
                         sb.Append("</td>")
                     End If

@@ -168,6 +168,7 @@ Public Class GLTreeCtrlTests
     <Fact>
     Public Sub PreviewShowsTheListedAccountsAsHtml()
         Dim shown As Boolean = False
+        execdata(dsnCompType, dsnCompStr, "update glctrls set ctrldesc=@p0 where ctrlcode=@p1", "Shares < 1 Year & Bonds", "30")
         frm.findctrlcode.Text = "30"
         WhenShown(Function(f) TypeOf f Is ShowHTMLRpt,
                   Sub(f)
@@ -184,6 +185,7 @@ Public Class GLTreeCtrlTests
         Assert.Contains(">ParentsDescription</td>", html)
         Assert.Contains("<td align='right' valign='top' style='border: solid 1px blue;'>1</td>" &
                         "<td align='left' valign='top' style='border: solid 1px blue;'>30</td>", html)
+        Assert.Contains("'>Shares &lt; 1 Year &amp; Bonds</td>", html)
         Assert.Contains("'>PL</td><td align='left' valign='top' style='border: solid 1px blue;'>&nbsp</td>", html)
     End Sub
 
