@@ -42,14 +42,13 @@ Public Class GLTreeCtrl
     End Function
 
     Private Sub GLAccts_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim retval As Integer
         Dim NewVersion As String = ""
         Dim ComponentName As String = Me.GetType.Assembly.GetName.Name
         ComponentName &= ".dll"
         ' The version comes from this assembly's DLL under sComponentPath. If that file is absent,
         ' the title ends in "Rel. " with nothing after it.
         If System.IO.File.Exists(sComponentPath & "\" & ComponentName) Then
-            Dim fvi As Object = FileVersionInfo.GetVersionInfo(sComponentPath & "\" & ComponentName)
+            Dim fvi As FileVersionInfo = FileVersionInfo.GetVersionInfo(sComponentPath & "\" & ComponentName)
             NewVersion = fvi.FileVersion.ToString
         End If
         Me.Text = sMenudesc & " @ " & sCompName & " (" & sUserId & ") Rel. " & NewVersion
@@ -62,9 +61,8 @@ Public Class GLTreeCtrl
         ActiInit = VariantType.Empty
         CurRec = VariantType.Empty
         AddMode = VariantType.Empty
-        retval = 1
         ' Auto refresh starts checked, so each keystroke in a filter box requeries from the start.
-        AutoRefresh.Checked = IIf(retval <= 0, False, True)
+        AutoRefresh.Checked = True
         Find_Now()
     End Sub
 
