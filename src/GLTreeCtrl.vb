@@ -19,7 +19,7 @@ Public Class GLTreeCtrl
             Case Keys.Enter
                 ' Only these exact type names are matched, so a control derived from TextBox or
                 ' ComboBox under another class name keeps its normal Enter handling.
-                Dim ctrlName As String = Me.ActiveControl.GetType().Name.Trim.ToString.ToUpper
+                Dim ctrlName As String = Me.ActiveControl.GetType().Name.ToUpper
                 Select Case ctrlName
                     Case ("TextBox").ToUpper
                         ' Enter moves focus to the next control like Tab, and returning True keeps
