@@ -129,7 +129,6 @@ Public Class GLTreeCtrl
         End With
         ' Row colour follows the trimmed code length. For example, "10" is Blue, "1001" DarkBlue,
         ' "100101" DarkSlateBlue, and anything longer than 6 is Black.
-        Dim mRowCtr As Double = 0
         For Each mRow As DataGridViewRow In FindGrid.Rows
             If Not mRow.IsNewRow Then
                 If Not mRow.Cells("ctrlcode").Value Is DBNull.Value Then
