@@ -226,7 +226,7 @@ Public Class GLTreeCtrl
         Find_Now()
     End Sub
 
-    Private Sub cmdPrnt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrvw.Click
+    Private Sub cmdPrvw_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrvw.Click
         sIsErrors = 0.0#
         If sIsErrors > 0.0# Then
             Exit Sub
