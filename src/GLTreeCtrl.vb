@@ -217,10 +217,9 @@ Public Class GLTreeCtrl
         ' edited row.
         sFindctrlcode = ""
         Dim frmUpdt As GLTreeCtrlUpdt
-        Dim mctrlcode As String = ""
         frmUpdt = New GLTreeCtrlUpdt
         With frmUpdt
-            .ctrlcode.Text = mctrlcode
+            .ctrlcode.Text = ""
             .ShowDialog()
         End With
         Find_Now()
@@ -254,7 +253,6 @@ Public Class GLTreeCtrl
     ''' borders still draw.
     ''' </summary>
     Private Function ConvertToHtmlFile() As String
-        Dim strHtmlFile As String = ""
         Dim sb As New System.Text.StringBuilder
         sb.Append("<html xmlns='http://www.w3.org/1999/xhtml'>")
         sb.Append("<head>")
@@ -322,8 +320,7 @@ Public Class GLTreeCtrl
         sb.Append("</p>")
         sb.Append("</body>")
         sb.Append("</html>")
-        strHtmlFile = sb.ToString
-        Return strHtmlFile
+        Return sb.ToString
     End Function
 
 End Class
